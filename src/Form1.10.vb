@@ -564,8 +564,8 @@ Partial Public Class Form1
 
         ' Clear Spins and Tool Tips out of Window
         For xv = 1 To 5
-            PlayersSpins.Item(xv).Text = ""
-            ToolTip2.SetToolTip(PlayersSpins.Item(xv), "")
+            PlayersSpins(xv).Text = ""
+            ToolTip2.SetToolTip(PlayersSpins(xv), "")
         Next
 
 

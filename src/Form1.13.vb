@@ -15,6 +15,36 @@ Partial Public Class Form1
     Private ad As DateTime
     Private bd As DateTime
     Private bf As DateTime
+    Private t0 As DateTime
+    Private t2 As DateTime
+    Private d As DateTime
+    Private StartTime As DateTime
+    Private ThisTime As DateTime
+    Private StartTime2 As DateTime
+    Private ThisTime2 As DateTime
+    Private RegSpeak As DateTime
+    Private RegTemp As DateTime
+    Private ListSpeak As DateTime
+    Private TempSpeak As DateTime
+    Private TopSpeak As DateTime
+    Private TopTemp As DateTime
+    Private EspSpeak As DateTime
+    Private EspTemp As DateTime
+    Private u As DateTime
+    Private v As DateTime
+    Private w As DateTime
+    Private x As DateTime
+    Private y As DateTime
+    Private z As DateTime
+    Private aa As DateTime
+    Private av As DateTime
+    Private aw As DateTime
+    Private ax As DateTime
+    Private ay As DateTime
+    Private az As DateTime
+    Private ba As DateTime
+    Private bb As DateTime
+    Private bc As DateTime
 
 #Region " Windows Form Designer generated code "
 

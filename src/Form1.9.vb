@@ -12,8 +12,6 @@ Partial Public Class Form1
     Private needsNow As DateTime
     Private espNow As DateTime
     Private autoFillNow As DateTime
-    Private Declare Function DapiSpeak Lib "vzdapi.dll" (ByVal txt As String, ByVal Timeout As Integer) As Boolean
-    Private Declare Function DapiESP Lib "vzdapi.dll" (ByVal Avatar As String, ByVal txt As String, ByVal Timeout As Integer) As Boolean
 
     ''' <summary>
     ''' Announces the checked players, or "Everyone May Answer" if none are checked. EndList 0 adds

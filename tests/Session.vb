@@ -1,0 +1,158 @@
+Imports System.Reflection
+Imports System.Runtime.ExceptionServices
+Imports System.Threading
+Imports SlingoHost
+
+' Runs the program in a data folder of its own against the chat stand-in (stubs/libvzdapi.so),
+' on one STA thread, and answers its message and input boxes as a user would.
+Public Class Session
+    Implements IDisposable
+
+    Public ReadOnly Folder As String
+    Public Form As Form1
+    ' The next boxes' answers in order: the text of a button to press, or the text to type into an
+    ' input box. A box whose buttons don't hold the next answer is closed with OK.
+    Public ReadOnly Answers As New Queue(Of String)
+    Public ReadOnly Messages As New List(Of String)
+    Private ReadOnly Errors As New List(Of Exception)
+    Private ReadOnly Answered As New HashSet(Of Form)
+    Private WithEvents Answerer As New System.Windows.Forms.Timer With {.Interval = 20}
+
+    Private Sub New(ByVal dataFolder As String)
+        Folder = If(dataFolder, Path.Combine(Path.GetTempPath(), "slingo-" & Guid.NewGuid().ToString("N")))
+        Directory.CreateDirectory(Folder)
+        If Not File.Exists(ChatFile) Then File.WriteAllText(ChatFile, "")
+        Environment.CurrentDirectory = Folder
+        Environment.SetEnvironmentVariable("VZONES_CHAT", ChatFile)
+        Environment.SetEnvironmentVariable("VZONES_AVATAR", "Hoster")
+        AddHandler Application.ThreadException, AddressOf Failed
+        Answerer.Start()
+    End Sub
+
+    ' Runs body on a thread of its own, as Windows Forms needs, and rethrows what it threw.
+    Public Shared Sub Run(ByVal body As Action(Of Session), Optional ByVal dataFolder As String = Nothing)
+        Dim failure As ExceptionDispatchInfo = Nothing
+        Dim th As New Thread(Sub()
+                                 Try
+                                     Using s As New Session(dataFolder)
+                                         body(s)
+                                     End Using
+                                 Catch ex As Exception
+                                     failure = ExceptionDispatchInfo.Capture(ex)
+                                 End Try
+                             End Sub)
+        th.SetApartmentState(ApartmentState.STA)
+        th.Start()
+        th.Join()
+        If failure IsNot Nothing Then failure.Throw()
+    End Sub
+
+    Public ReadOnly Property ChatFile As String
+        Get
+            Return Path.Combine(Folder, "chat.txt")
+        End Get
+    End Property
+
+    ' A new run of the program: what Form1 keeps in shared fields starts afresh.
+    Public Function Open() As Form1
+        For Each a As Array In New Array() {Form1.MacroArray, Form1.AlreadyWon, Form1.myarround, Form1.myarround2, Form1.myarrday, Form1.myarrday2, Form1.myarrmonth, Form1.myarrmonth2, Form1.GetText, Form1.GetTextPick, Form1.RoundNames, Form1.RoundPick}
+            Array.Clear(a, 0, a.Length)
+        Next
+        Form1.hostname = "Unknown" : Form1.RoundNumber = 0 : Form1.JackPotCode = "" : Form1.JackpotWinners = 0
+        Form1.LastAmount = 0 : Form1.LastAvie = "" : Form1.TimerStarted = False : Form1.SendingSpins = False
+        Form = New Form1()
+        Form.Show()
+        Pump(100)
+        ' Only the pacing between spoken lines is shortened.
+        Form1.interval = 0 : Form1.ESP_interval = 0
+        Return Form
+    End Function
+
+    ' Opens the program, presses Start with its jackpot off and registers the players.
+    Public Function Started(ByVal ParamArray players() As String) As Form1
+        Open()
+        Form.RB_JPDisabled.Checked = True
+        Form.Button_Start.PerformClick()
+        For Each p As String In players
+            Player(p, "** Slingo Card Initialized **")
+        Next
+        If players.Length > 0 Then Form.Button_GetRegs.PerformClick()
+        Return Form
+    End Function
+
+    ' Closes the window with Yes to "Are you sure…".
+    Public Sub Close()
+        Answers.Clear()
+        Answers.Enqueue("Yes")
+        Form.Close()
+        Pump(100)
+    End Sub
+
+    Public Sub Player(ByVal name As String, ByVal text As String)
+        Append("ESP from " & name & ": " & text)
+    End Sub
+
+    Public Sub Append(ByVal line As String)
+        File.AppendAllText(ChatFile, line & vbCrLf)
+    End Sub
+
+    Public Function Chat() As String
+        Return File.ReadAllText(ChatFile)
+    End Function
+
+    Public Function Said(ByVal text As String) As Boolean
+        Return Chat().Contains("Hoster: " & text & vbCrLf)
+    End Function
+
+    Public Function Esped(ByVal name As String, ByVal text As String) As Boolean
+        Return Chat().Contains("ESP to " & name & ": " & text & vbCrLf)
+    End Function
+
+    Public Sub Pump(ByVal ms As Integer)
+        Dim until As DateTime = Now.AddMilliseconds(ms)
+        Do
+            Application.DoEvents()
+            Thread.Sleep(5)
+        Loop While Now < until
+        If Errors.Count > 0 Then ExceptionDispatchInfo.Capture(Errors(0)).Throw()
+    End Sub
+
+    Public Sub WaitFor(ByVal done As Func(Of Boolean), Optional ByVal seconds As Integer = 20)
+        Dim until As DateTime = Now.AddSeconds(seconds)
+        Do Until done()
+            If Now > until Then Throw New TimeoutException("waited " & seconds & " s")
+            Pump(20)
+        Loop
+    End Sub
+
+    Private Sub Failed(ByVal sender As Object, ByVal e As ThreadExceptionEventArgs)
+        Errors.Add(e.Exception)
+    End Sub
+
+    Private Sub Answerer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Answerer.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            Dim text As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+            Dim buttons As List(Of Button) = f.Controls.OfType(Of Button)().ToList()
+            Dim box As TextBox = f.Controls.OfType(Of TextBox)().FirstOrDefault()
+            If TypeOf f Is Form1 OrElse buttons.Count = 0 OrElse (text Is Nothing And box Is Nothing) OrElse Not Answered.Add(f) Then Continue For
+            Dim wanted As String = If(Answers.Count > 0, Answers.Peek(), "OK")
+            If text Is Nothing Then
+                box.Text = Answers.Dequeue()
+                wanted = "OK"
+            Else
+                Messages.Add(CStr(text.GetValue(f)))
+            End If
+            Dim press As Button = buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = wanted)
+            If press IsNot Nothing And text IsNot Nothing And Answers.Count > 0 Then Answers.Dequeue()
+            If press Is Nothing Then press = buttons.First(Function(b) b.Text.Replace("&", "") = "OK")
+            press.PerformClick()
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Form IsNot Nothing AndAlso Not Form.IsDisposed Then Close()
+        Answerer.Dispose()
+        RemoveHandler Application.ThreadException, AddressOf Failed
+        Environment.CurrentDirectory = Path.GetTempPath()
+    End Sub
+End Class
