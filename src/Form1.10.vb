@@ -14,7 +14,7 @@ Partial Public Class Form1
             RichTextBox1.Clear()
             ' The length of this null-filled buffer caps how much text is read.
             Result = New String(vbNullChar, 32678)
-            RichTextBox1.Text = DapiGetText(Result, Len(Result), 5000)
+            RichTextBox1.Text = Replace(DapiGetText(Result, Len(Result), 5000), vbCr, "")
             'reading VZones text window. Max read is 32678 charaters
             If RichTextBox1.TextLength < 5 Then
                 MsgBox("DapiTimeOut - No Text Grabbed")

@@ -396,7 +396,7 @@ GETOUT:
         ' searched for there.
         RTB_FileTemp.Text = RTB_FileTemp.Text & " *** END OF LISTVIEW *** " & vbLf
         Try
-            RTB_FileTemp.SaveFile(recoverpath + "\SlingoJPgames.sjg", RichTextBoxStreamType.PlainText)
+            System.IO.File.WriteAllText(recoverpath + "\SlingoJPgames.sjg", RTB_FileTemp.Text)
         Catch ex As Exception
             If CB_BackupFail.Checked = True Then
                 MsgBox("Error saving JP Games, File already in use" & vbNewLine & "Crash Avoided")
@@ -411,7 +411,7 @@ GETOUT:
         Dim intComma As Integer
         Dim intCounter As Integer
         ' Not wrapped in Try, so a missing or locked file throws out of this function.
-        RTB_FileTemp.LoadFile(recoverpath + "\SlingoJPgames.sjg", RichTextBoxStreamType.PlainText)
+        RTB_FileTemp.Text = System.IO.File.ReadAllText(recoverpath + "\SlingoJPgames.sjg")
         intLast = 1
         LV_JPGames.Items.Clear()
         CB_JackPotGame.Items.Clear()

@@ -110,10 +110,10 @@ Partial Public Class Form1
 
         RTB_Settings.AppendText("Warn JP Won = " & (CB_WarnJPwon.CheckState).ToString & vbLf)
         RTB_Settings.AppendText("JP Bonus Amount = " & (NUD_JPBonusAmount.Value).ToString & vbLf)
-        RTB_Settings.SaveFile(recoverpath & "\SlingoHost.hsf", RichTextBoxStreamType.PlainText)
+        System.IO.File.WriteAllText(recoverpath & "\SlingoHost.hsf", RTB_Settings.Text)
     End Function
     Private Function LoadSettings()
-        RTB_Settings.LoadFile(recoverpath & "\SlingoHost.hsf", RichTextBoxStreamType.PlainText)
+        RTB_Settings.Text = System.IO.File.ReadAllText(recoverpath & "\SlingoHost.hsf")
         Dim start As Integer
         Dim Endd As Integer
         Dim Result As Integer
@@ -367,7 +367,7 @@ Partial Public Class Form1
 
 
             Try
-                RTB_Points.SaveFile(filename, RichTextBoxStreamType.PlainText)
+                System.IO.File.WriteAllText(filename, RTB_Points.Text)
             Catch ex As Exception
                 ' A failed save is never raised. The message appears only when the user asked to
                 ' be warned.
@@ -390,7 +390,7 @@ Partial Public Class Form1
 
         RTB_Points.Clear()
         If filename <> "" Then
-            RTB_Points.LoadFile(filename, RichTextBoxStreamType.PlainText)
+            RTB_Points.Text = Replace(System.IO.File.ReadAllText(filename), vbCr, "")
             ' InStr is 1-based. The Round header must start the file (roundpoints = 1) for the
             ' fixed offsets below to line up.
             roundpoints = InStr(1, RTB_Points.Text, "============Round Points===============")
@@ -547,7 +547,7 @@ Partial Public Class Form1
                 Total_Day = Total_Day + myarrday2.GetValue(LoopVar2)
                 tb_pointsmanual.Text = myarrday2.GetValue(LoopVar2)
                 rtb_pointsday.AppendText(tb_pointsmanual.Text)
-                rtb_pointsday.AppendText(vbNewLine)
+                rtb_pointsday.AppendText(vbLf)
             End If
 
         Next LoopVar2
@@ -576,7 +576,7 @@ Partial Public Class Form1
                 Total_Month = Total_Month + myarrmonth2.GetValue(LoopVar2)
                 tb_pointsmanual.Text = myarrmonth2.GetValue(LoopVar2)
                 rtb_pointsmonth.AppendText(tb_pointsmanual.Text)
-                rtb_pointsmonth.AppendText(vbNewLine)
+                rtb_pointsmonth.AppendText(vbLf)
             End If
         Next LoopVar2
 

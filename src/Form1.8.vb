@@ -183,7 +183,7 @@ Partial Public Class Form1
                                 LB = LB1
                             End If
                         End While
-                        LB1 = InStr(LB, RichTextBox1.Text, ": ")
+                        LB1 = InStr(LB + 1, RichTextBox1.Text, ": ")
                         ' Chat lines read "Name: text", so the name runs from after the line feed
                         ' up to the first ": ". With LB = 10 and ": " at 15, Mid takes characters
                         ' 11 to 14.

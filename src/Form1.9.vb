@@ -301,7 +301,7 @@ Partial Public Class Form1
         End If
         Try
             RTB_FileTemp.Text = Encrypt(BackString, "CHANGE_ME_BACKUP_KEY")
-            RTB_FileTemp.SaveFile(recoverpath + "\SlingoHost.hbu", RichTextBoxStreamType.PlainText)
+            System.IO.File.WriteAllText(recoverpath + "\SlingoHost.hbu", RTB_FileTemp.Text)
         Catch ex As Exception
             If CB_BackupFail.Checked = True Then
                 MsgBox("Error saving backup, File already in use" & Chr(13) & Chr(10) & "Crash Avoided (Game should continue ok)")
@@ -321,7 +321,7 @@ Partial Public Class Form1
                 If System.IO.File.Exists(recoverpath + "\SlingoPoints.hps") = True Then
                     loadpointsfile(recoverpath + "\SlingoPoints.hps")
                 End If
-                RTB_FileTemp.LoadFile(recoverpath + "\SlingoHost.hbu", RichTextBoxStreamType.PlainText)
+                RTB_FileTemp.Text = System.IO.File.ReadAllText(recoverpath + "\SlingoHost.hbu")
 
                 RTB_FileTemp.Text = Decrypt(RTB_FileTemp.Text, "CHANGE_ME_BACKUP_KEY")
 

@@ -80,6 +80,44 @@ Public Class Session
         Return Form
     End Function
 
+    ' Registers the players, then presses Send Spins for round number (round 1 counts down).
+    Public Function Spun(ByVal round As Integer, ByVal ParamArray players() As String) As Form1
+        Started(players)
+        Form1.RoundNumber = round - 1
+        Answers.Enqueue("Yes")
+        Form.Button_SendSpins.PerformClick()
+        Return Form
+    End Function
+
+    ' Sets a player's spins, then lets the round's 30 seconds pass quickly while the player's
+    ' lines are read, until the round is scored.
+    Public Sub PlayRound(ByVal name As String, ByVal spins() As String, ByVal ParamArray lines() As String)
+        Dim row As ListViewItem = Me.Row(name)
+        For i As Integer = 0 To 4
+            row.SubItems(i + 1).Text = spins(i)
+        Next
+        Form.CountdownTimer.Interval = 10
+        Form.Button_StartTimer.PerformClick()
+        For Each line As String In lines
+            Player(name, line)
+        Next
+        WaitFor(Function() Form.Button_SendSpins.Text = "Send Spins")
+    End Sub
+
+    ' A click on a control that has no PerformClick, such as a label.
+    Public Sub Click(ByVal c As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, New Object() {EventArgs.Empty})
+    End Sub
+
+    Public Function Row(ByVal name As String) As ListViewItem
+        Return Form.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = name)
+    End Function
+
+    Public Function DayPoints(ByVal name As String) As Integer
+        Dim i As Integer = Array.IndexOf(Form1.myarrday, name)
+        Return If(i < 0, 0, Form1.myarrday2(i))
+    End Function
+
     ' Closes the window with Yes to "Are you sure…".
     Public Sub Close()
         Answers.Clear()
