@@ -11,7 +11,7 @@ Public Class Session
     Public ReadOnly Folder As String
     Public Form As Form1
     ' The next boxes' answers in order: the text of a button to press, or the text to type into an
-    ' input box. A box whose buttons don't hold the next answer is closed with OK.
+    ' input box or a file dialog. A box whose buttons don't hold the next answer is closed with OK.
     Public ReadOnly Answers As New Queue(Of String)
     Public ReadOnly Messages As New List(Of String)
     Private ReadOnly Errors As New List(Of Exception)
@@ -169,20 +169,20 @@ Public Class Session
 
     Private Sub Answerer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Answerer.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            Dim text As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+            Dim message As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
             Dim buttons As List(Of Button) = f.Controls.OfType(Of Button)().ToList()
-            Dim box As TextBox = f.Controls.OfType(Of TextBox)().FirstOrDefault()
-            If TypeOf f Is Form1 OrElse buttons.Count = 0 OrElse (text Is Nothing And box Is Nothing) OrElse Not Answered.Add(f) Then Continue For
-            Dim wanted As String = If(Answers.Count > 0, Answers.Peek(), "OK")
-            If text Is Nothing Then
+            ' An input box has a text box, a file dialog an empty combo box for the file's name.
+            Dim box As Control = If(CType(f.Controls.OfType(Of TextBox)().FirstOrDefault(), Control), f.Controls.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.Text = ""))
+            If TypeOf f Is Form1 OrElse buttons.Count = 0 OrElse (message Is Nothing And box Is Nothing) OrElse Not Answered.Add(f) Then Continue For
+            Dim press As Button = Nothing
+            If message Is Nothing Then
                 box.Text = Answers.Dequeue()
-                wanted = "OK"
             Else
-                Messages.Add(CStr(text.GetValue(f)))
+                Messages.Add(CStr(message.GetValue(f)))
+                If Answers.Count > 0 Then press = buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = Answers.Peek())
+                If press IsNot Nothing Then Answers.Dequeue()
             End If
-            Dim press As Button = buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = wanted)
-            If press IsNot Nothing And text IsNot Nothing And Answers.Count > 0 Then Answers.Dequeue()
-            If press Is Nothing Then press = buttons.First(Function(b) b.Text.Replace("&", "") = "OK")
+            If press Is Nothing Then press = buttons.First(Function(b) {"OK", "Save", "Open"}.Contains(b.Text.Replace("&", "")))
             press.PerformClick()
         Next
     End Sub
