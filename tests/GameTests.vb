@@ -171,28 +171,30 @@ Public Class GameTests
 
     <Fact>
     Public Sub Recover_brings_back_the_game_in_a_new_run()
-        Dim folder As String = Nothing
-        Dim card As String = Nothing
         Session.Run(Sub(s)
-                        folder = s.Folder
+                        s.Open()
+                        s.Form.MI_Recover.PerformClick()
+                        Assert.Equal("Error, No Recover Files Found", s.Messages.Last())
+                        s.Close()
                         s.Spun(2, "Alice", "Bob")
                         s.Form.RB_TokenJP.Checked = True
                         s.Form.NUD_TokenAmount.Value = 300
                         s.Form.Button_AddToJP.PerformClick()
-                        card = Form1.GameCard
-                    End Sub)
-        Session.Run(Sub(s)
+                        Dim card As String = Form1.GameCard
+                        Dim spins As String = s.Row("Bob").SubItems(3).Text
+                        s.Close()
                         s.Open()
                         s.Form.MI_Recover.PerformClick()
                         Assert.True(s.Said("Recovery complete"))
                         Assert.Equal({"Alice", "Bob"}, s.Form.ListView1.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text))
+                        Assert.Equal(spins, s.Row("Bob").SubItems(3).Text)
                         Assert.Equal(2, Form1.RoundNumber)
                         Assert.Equal(card, Form1.GameCard)
                         Assert.Equal("ReSend Spins", s.Form.Button_SendSpins.Text)
                         Assert.True(s.Form.Button_StartTimer.Enabled)
                         Assert.Equal("300t", s.Form.TB_TokenAmount.Text)
                         Assert.True(s.Form.RB_TokenJP.Checked)
-                    End Sub, folder)
+                    End Sub)
     End Sub
 
 End Class

@@ -18,8 +18,8 @@ Public Class Session
     Private ReadOnly Answered As New HashSet(Of Form)
     Private WithEvents Answerer As New System.Windows.Forms.Timer With {.Interval = 20}
 
-    Private Sub New(ByVal dataFolder As String)
-        Folder = If(dataFolder, Path.Combine(Path.GetTempPath(), "slingo-" & Guid.NewGuid().ToString("N")))
+    Private Sub New()
+        Folder = Path.Combine(Path.GetTempPath(), "slingo-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Folder)
         If Not File.Exists(ChatFile) Then File.WriteAllText(ChatFile, "")
         Environment.CurrentDirectory = Folder
@@ -30,11 +30,11 @@ Public Class Session
     End Sub
 
     ' Runs body on a thread of its own, as Windows Forms needs, and rethrows what it threw.
-    Public Shared Sub Run(ByVal body As Action(Of Session), Optional ByVal dataFolder As String = Nothing)
+    Public Shared Sub Run(ByVal body As Action(Of Session))
         Dim failure As ExceptionDispatchInfo = Nothing
         Dim th As New Thread(Sub()
                                  Try
-                                     Using s As New Session(dataFolder)
+                                     Using s As New Session()
                                          body(s)
                                      End Using
                                  Catch ex As Exception
@@ -192,5 +192,6 @@ Public Class Session
         Answerer.Dispose()
         RemoveHandler Application.ThreadException, AddressOf Failed
         Environment.CurrentDirectory = Path.GetTempPath()
+        Directory.Delete(Folder, True)
     End Sub
 End Class
