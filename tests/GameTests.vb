@@ -96,8 +96,8 @@ Public Class GameTests
     Public Sub Start_Timer_reads_the_spins_and_scores_the_round_at_times_up()
         Session.Run(Sub(s)
                         s.Spun(2, "Alice", "Bob")
-                        Dim square As Integer = 7
-                        s.PlayRound("Alice", {"G", "J", "G", "G", "G"}, "Slingo|Spin Taken", "SlingoGrid:" & square)
+                        s.SetSpins("Alice", "G", "J", "G", "G", "G")
+                        s.PlayRound("Alice: Slingo|Spin Taken", "Alice: SlingoGrid:7")
                         Assert.True(s.Said("** Times Up **"))
                         Assert.Equal("Taken", s.Row("Alice").SubItems(9).Text)
                         Assert.Equal(4200, s.DayPoints("Alice"))
@@ -132,7 +132,8 @@ Public Class GameTests
     Public Sub Full_Cards_and_its_menu_say_their_lists()
         Session.Run(Sub(s)
                         s.Spun(2, "Alice", "Bob")
-                        s.PlayRound("Alice", {"D", "J", "S", "J", "1"}, "Slingo|Spin Taken")
+                        s.SetSpins("Alice", "D", "J", "S", "J", "1")
+                        s.PlayRound("Alice: Slingo|Spin Taken")
                         s.Row("Bob").SubItems(7).Text = "111111111111"
                         s.Row("Bob").SubItems(16).Text = "FullCard"
                         s.Form.Button_FullCards.PerformClick()
@@ -146,7 +147,7 @@ Public Class GameTests
                         s.Form.MI_ListAllDevilsForGame.PerformClick()
                         Assert.EndsWith("Hoster: Alice (1)" & vbCrLf & "Hoster: End Of List" & vbCrLf, s.Chat())
                         s.Form.MI_ListNoRoundsNotSpun.PerformClick()
-                        Assert.EndsWith("Hoster: The following Avie's have not spun in some rounds" & vbCrLf & "Hoster: No one has missed any rounds yet this game" & vbCrLf, s.Chat())
+                        Assert.EndsWith("Hoster: The following Avie's have not spun in some rounds" & vbCrLf & "Hoster: Bob (1)" & vbCrLf & "Hoster: End Of List" & vbCrLf, s.Chat())
                         s.Form.MI_JackpotWinners.PerformClick()
                         Assert.Equal("JP Is Disabled", s.Messages.Last())
                     End Sub)

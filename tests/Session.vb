@@ -89,17 +89,19 @@ Public Class Session
         Return Form
     End Function
 
-    ' Sets a player's spins, then lets the round's 30 seconds pass quickly while the player's
-    ' lines are read, until the round is scored.
-    Public Sub PlayRound(ByVal name As String, ByVal spins() As String, ByVal ParamArray lines() As String)
-        Dim row As ListViewItem = Me.Row(name)
+    Public Sub SetSpins(ByVal name As String, ByVal ParamArray spins() As String)
         For i As Integer = 0 To 4
-            row.SubItems(i + 1).Text = spins(i)
+            Row(name).SubItems(i + 1).Text = spins(i)
         Next
+    End Sub
+
+    ' Lets the round's 30 seconds pass quickly while the players' ESPs ("Name: text") are read,
+    ' until the round is scored.
+    Public Sub PlayRound(ByVal ParamArray esps() As String)
         Form.CountdownTimer.Interval = 10
         Form.Button_StartTimer.PerformClick()
-        For Each line As String In lines
-            Player(name, line)
+        For Each esp As String In esps
+            Append("ESP from " & esp)
         Next
         WaitFor(Function() Form.Button_SendSpins.Text = "Send Spins")
     End Sub
