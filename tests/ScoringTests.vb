@@ -117,7 +117,7 @@ Public Class ScoringTests
                         s.Answers.Enqueue("Yes")
                         s.Form.MI_DeletePlayer.PerformClick()
                         s.Form.Button_GetRegs.PerformClick()
-                        Assert.Equal({"Bob"}, s.Form.ListView1.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text))
+                        Assert.Equal({"Bob"}, s.Players())
                         s.Player("Alice", "** Slingo Card Initialized **")
                         s.Form.Button_GetRegs.PerformClick()
                         Assert.Equal(2, s.Form.ListView1.Items.Count)

@@ -115,6 +115,10 @@ Public Class Session
         Return Form.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = name)
     End Function
 
+    Public Function Players() As IEnumerable(Of String)
+        Return Form.ListView1.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text)
+    End Function
+
     Public Function DayPoints(ByVal name As String) As Integer
         Dim i As Integer = Array.IndexOf(Form1.myarrday, name)
         Return If(i < 0, 0, Form1.myarrday2(i))
