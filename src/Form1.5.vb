@@ -422,7 +422,7 @@ Partial Public Class Form1
         '
         'Button_changepoints
         '
-        Me.Button_changepoints.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Button_changepoints.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button_changepoints.Location = New System.Drawing.Point(64, 184)
         Me.Button_changepoints.Name = "Button_changepoints"
         Me.Button_changepoints.Size = New System.Drawing.Size(48, 18)
@@ -431,7 +431,7 @@ Partial Public Class Form1
         '
         'Button_addpoints
         '
-        Me.Button_addpoints.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Button_addpoints.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button_addpoints.Location = New System.Drawing.Point(64, 224)
         Me.Button_addpoints.Name = "Button_addpoints"
         Me.Button_addpoints.Size = New System.Drawing.Size(48, 18)
@@ -721,7 +721,7 @@ Partial Public Class Form1
         '
         'Button_ExitTie
         '
-        Me.Button_ExitTie.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Button_ExitTie.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button_ExitTie.Location = New System.Drawing.Point(104, 224)
         Me.Button_ExitTie.Name = "Button_ExitTie"
         Me.Button_ExitTie.Size = New System.Drawing.Size(48, 16)
@@ -730,7 +730,7 @@ Partial Public Class Form1
         '
         'Button_StartTie
         '
-        Me.Button_StartTie.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Button_StartTie.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button_StartTie.Location = New System.Drawing.Point(8, 224)
         Me.Button_StartTie.Name = "Button_StartTie"
         Me.Button_StartTie.Size = New System.Drawing.Size(48, 16)
@@ -741,7 +741,7 @@ Partial Public Class Form1
         '
         Me.Button_GetNumbers.ContextMenu = Me.CM_AutoFill
         Me.Button_GetNumbers.Enabled = False
-        Me.Button_GetNumbers.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Button_GetNumbers.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button_GetNumbers.Location = New System.Drawing.Point(8, 48)
         Me.Button_GetNumbers.Name = "Button_GetNumbers"
         Me.Button_GetNumbers.Size = New System.Drawing.Size(64, 16)
@@ -760,7 +760,7 @@ Partial Public Class Form1
         'Button_PickNumber
         '
         Me.Button_PickNumber.Enabled = False
-        Me.Button_PickNumber.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Button_PickNumber.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button_PickNumber.Location = New System.Drawing.Point(72, 48)
         Me.Button_PickNumber.Name = "Button_PickNumber"
         Me.Button_PickNumber.Size = New System.Drawing.Size(80, 16)
@@ -778,7 +778,7 @@ Partial Public Class Form1
         'Button_ListWhoCanAnswer
         '
         Me.Button_ListWhoCanAnswer.Enabled = False
-        Me.Button_ListWhoCanAnswer.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Button_ListWhoCanAnswer.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button_ListWhoCanAnswer.Location = New System.Drawing.Point(8, 32)
         Me.Button_ListWhoCanAnswer.Name = "Button_ListWhoCanAnswer"
         Me.Button_ListWhoCanAnswer.Size = New System.Drawing.Size(144, 16)
@@ -789,7 +789,7 @@ Partial Public Class Form1
         '
         Me.Button_NeedsToAnswer.ContextMenu = Me.CM_TieBreaker
         Me.Button_NeedsToAnswer.Enabled = False
-        Me.Button_NeedsToAnswer.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Button_NeedsToAnswer.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button_NeedsToAnswer.Location = New System.Drawing.Point(8, 16)
         Me.Button_NeedsToAnswer.Name = "Button_NeedsToAnswer"
         Me.Button_NeedsToAnswer.Size = New System.Drawing.Size(144, 16)
@@ -798,7 +798,7 @@ Partial Public Class Form1
         '
         'Button_ReSetTie
         '
-        Me.Button_ReSetTie.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Button_ReSetTie.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button_ReSetTie.Location = New System.Drawing.Point(56, 224)
         Me.Button_ReSetTie.Name = "Button_ReSetTie"
         Me.Button_ReSetTie.Size = New System.Drawing.Size(48, 16)
@@ -963,7 +963,6 @@ Partial Public Class Form1
         '
         Me.MI_SayPlayersSpints.Index = 3
         Me.MI_SayPlayersSpints.Text = "Players Spins"
-        Me.MI_SayPlayersSpints.Visible = False
         '
         'RTB_FileTemp
         '

@@ -123,6 +123,7 @@ Public Class GameTests
                         Assert.Equal("D", s.Form.PlayersSpin1.Text)
                         Assert.Equal("Devil", s.Form.ToolTip2.GetToolTip(s.Form.PlayersSpin1))
                         Assert.Equal("Joker", s.Form.ToolTip2.GetToolTip(s.Form.PlayersSpin2))
+                        Assert.True(s.Form.MI_SayPlayersSpints.Visible)
                         s.Form.MI_SayPlayersSpints.PerformClick()
                         Assert.StartsWith("D | J | ", s.Messages.Last())
                     End Sub)
