@@ -54,7 +54,7 @@ Public Class Session
     End Property
 
     ' A new run of the program: what Form1 keeps in shared fields starts afresh.
-    Public Function Open() As Form1
+    Public Sub Open()
         For Each a As Array In New Array() {Form1.MacroArray, Form1.AlreadyWon, Form1.myarround, Form1.myarround2, Form1.myarrday, Form1.myarrday2, Form1.myarrmonth, Form1.myarrmonth2, Form1.GetText, Form1.GetTextPick, Form1.RoundNames, Form1.RoundPick}
             Array.Clear(a, 0, a.Length)
         Next
@@ -65,11 +65,10 @@ Public Class Session
         Pump(100)
         ' Only the pacing between spoken lines is shortened.
         Form1.interval = 0 : Form1.ESP_interval = 0
-        Return Form
-    End Function
+    End Sub
 
     ' Opens the program, presses Start with its jackpot off and registers the players.
-    Public Function Started(ByVal ParamArray players() As String) As Form1
+    Public Sub Started(ByVal ParamArray players() As String)
         Open()
         Form.RB_JPDisabled.Checked = True
         Form.Button_Start.PerformClick()
@@ -77,17 +76,15 @@ Public Class Session
             Player(p, "** Slingo Card Initialized **")
         Next
         If players.Length > 0 Then Form.Button_GetRegs.PerformClick()
-        Return Form
-    End Function
+    End Sub
 
     ' Registers the players, then presses Send Spins for round number (round 1 counts down).
-    Public Function Spun(ByVal round As Integer, ByVal ParamArray players() As String) As Form1
+    Public Sub Spun(ByVal round As Integer, ByVal ParamArray players() As String)
         Started(players)
         Form1.RoundNumber = round - 1
         Answers.Enqueue("Yes")
         Form.Button_SendSpins.PerformClick()
-        Return Form
-    End Function
+    End Sub
 
     Public Sub SetSpins(ByVal name As String, ByVal ParamArray spins() As String)
         For i As Integer = 0 To 4
