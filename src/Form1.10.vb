@@ -440,7 +440,7 @@ Partial Public Class Form1
                 ' The offset stored here (+100 or +50) is what ShowCard strips by testing against
                 ' 100.
                 If JackPotCode <> "" Then
-                    If Mid(JackPotCode, x + 1 + t * 5, 1) = "1" Then
+                    If Mid(JackPotCode, x * 5 + t + 1, 1) = "1" Then
                         GameCard &= Chr(v + 100)
                     Else
                         GameCard &= Chr(v + 50)

@@ -366,7 +366,7 @@ Partial Public Class Form1
                                             End If
                                         Next
 
-                                        If counter3 > -1 And counter3 < 26 Then
+                                        If counter3 > 0 And counter3 < 26 Then
 
 
                                             For counter2 = 1 To 6

@@ -26,11 +26,11 @@ Public Class ScoringTests
     End Sub
 
     <Fact>
-    Public Sub A_square_already_used_is_refused()
+    Public Sub A_square_already_used_or_off_the_card_is_refused()
         Session.Run(Sub(s)
                         s.Spun(2, "Alice")
                         s.SetSpins("Alice", "S", "S", "31", "46", "61")
-                        s.PlayRound("Alice: SlingoGrid:7", "Alice: SlingoGrid:7")
+                        s.PlayRound("Alice: SlingoGrid:0", "Alice: SlingoGrid:7", "Alice: SlingoGrid:7")
                         Assert.Equal("7", s.Row("Alice").SubItems(10).Text)
                         Assert.Equal("", s.Row("Alice").SubItems(11).Text)
                         Assert.Equal(200, s.DayPoints("Alice"))
@@ -83,6 +83,18 @@ Public Class ScoringTests
                         Assert.Equal(1000, s.DayPoints("Alice"))
                         Assert.Equal(1100, s.DayPoints("Bob"))
                         Assert.Equal(100, s.DayPoints("Cat"))
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub The_card_flags_the_jackpot_pattern_s_squares()
+        Session.Run(Sub(s)
+                        s.Open()
+                        For q As Integer = 1 To 25
+                            If Form1.JPGrid(q).BackColor.Equals(Color.Black) <> (q = 2) Then s.Click(Form1.JPGrid(q))
+                        Next
+                        s.Form.Button_Start.PerformClick()
+                        Assert.Equal({2}, Enumerable.Range(1, 25).Where(Function(q) Asc(Form1.GameCard(q - 1)) > 100))
                     End Sub)
     End Sub
 
