@@ -45,8 +45,12 @@ Partial Public Class Form1
                         avie = Mid(RichTextBox1.Text, p + 9, q - p - 9)
                         ' i now points at the line feed that ends this message. The next search
                         ' for a line feed followed by "ESP from" starts there, so back-to-back
-                        ' messages are still found.
+                        ' messages are still found. A last message with no line feed runs to the
+                        ' end of the text, and i past the end ends the loop.
                         i = InStr(q, RichTextBox1.Text, vbLf, CompareMethod.Binary)
+                        If i < 1 Then
+                            i = RichTextBox1.TextLength + 1
+                        End If
 
                         regtime = Mid(RichTextBox1.Text, q + 2, i - q - 2)
                         If regtime = "** Slingo Card Initialized **" Then

@@ -283,8 +283,8 @@ Partial Public Class Form1
                     End If
                 Loop
 
-                ' The loop ends when no further line feed follows, because StartOfTalker becomes
-                ' 0.
+                ' The loop ends when no further message follows, because StartOfTalker becomes
+                ' 0 or passes the end of the text.
                 Do While StartOfTalker < msgbuf.Length And StartOfTalker > 0
                     readcheck = InStr(StartOfTalker, msgbuf, ControlChars.Lf & "ESP from ", CompareMethod.Binary)
 
@@ -299,13 +299,17 @@ Partial Public Class Form1
                         playername = Mid(msgbuf, (readcheck + 9), (templen - readcheck - 9))
 
                         StartOfTalker = InStr(templen, msgbuf, ControlChars.Lf, CompareMethod.Binary)
+                        If StartOfTalker < 1 Then
+                            StartOfTalker = msgbuf.Length + 2
+                        End If
 
                         counter = AvieIndex(playername)
                         ' Only names AvieIndex finds are handled. Messages from other names are
                         ' skipped.
                         If counter > -1 Then
                             ' The text starts after ": " and leaves out the one character just
-                            ' before the line feed.
+                            ' before the line feed. A last message with no line feed is taken to
+                            ' the end.
                             playercard = Mid(msgbuf, (templen + 2), (StartOfTalker - templen - 3))
 
                             Select Case playercard
@@ -352,7 +356,7 @@ Partial Public Class Form1
                                                 End If
                                             End If
                                         End If
-                                        counter3 = MakeNumber(playercard)
+                                        Integer.TryParse(MakeNumber(playercard), counter3)
 
                                         For counter2 = 1 To 5
                                             If ListView1.Items(counter).SubItems(counter2 + 9).Text <> "" Then

@@ -176,9 +176,13 @@ Partial Public Class Form1
                         End While
                         LB1 = LB
                         ' Leaves LB on the last line feed before the final banner, so the
-                        ' speaker's name starts at LB + 1.
+                        ' speaker's name starts at LB + 1. No line feed after the banner also
+                        ' ends the search.
                         While LB1 < LB2
                             LB1 = InStr(LB + 1, RichTextBox1.Text, vbLf)
+                            If LB1 = 0 Then
+                                LB1 = LB2
+                            End If
                             If LB1 < LB2 Then
                                 LB = LB1
                             End If
@@ -198,7 +202,7 @@ Partial Public Class Form1
                 Button_Start.SendToBack()
                 MI_Jackpot.Enabled = True
                 ' Closes the jackpot settings panel before its menu item is locked for the game.
-                ButtonExitJPSettings.PerformClick()
+                ButtonExitJPSettings_Click(ButtonExitJPSettings, EventArgs.Empty)
                 MI_JPSettings.Enabled = False
                 ' Any value other than 0 skips the host announcement, jackpot setup, new card and
                 ' card readout. Only host detection runs.
@@ -521,11 +525,15 @@ Partial Public Class Form1
                     ' name starts at P + 9 and ends before ": ".
                     Getme = Mid(RichTextBox1.Text, P + 9, N - P - 9)
 
-                    ' X moves to the end of this line. When no line feed follows, X becomes 0 and
-                    ' the scan ends.
+                    ' X moves to the end of this line. When no line feed follows, the reply runs
+                    ' to the end of the text and X past the end ends the scan.
                     X = InStr(N, RichTextBox1.Text, Chr(10))
+                    If X < 1 Then
+                        X = RichTextBox1.TextLength + 1
+                    End If
                     spoke = Mid(RichTextBox1.Text, N + 2, X - N - 2)
-                    Y = MakeNumber(spoke)
+                    ' A run of digits too long for Integer gives 0, which is no pick.
+                    Integer.TryParse(MakeNumber(spoke), Y)
 
                     ' Only picks from 1 to 100 are kept. A later reply from the same sender reuses
                     ' their slot, so the last pick wins.

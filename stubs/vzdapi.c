@@ -28,9 +28,12 @@ int DapiStop(void) { return 0; }
 
 static int append(const char *prefix, const char *who, const char *txt)
 {
-    FILE *f = DapiIsVZThere() ? fopen(chat(), "ab") : NULL;
+    FILE *f = DapiIsVZThere() ? fopen(chat(), "a+b") : NULL;
     if (!f) return 0;
-    fprintf(f, "%s%s: %s\r\n", prefix, who, txt);
+    /* A message starts a line of its own, also after a player's line written without an end. */
+    int last = fseek(f, -1, SEEK_END) == 0 ? getc(f) : '\n';
+    fseek(f, 0, SEEK_END);
+    fprintf(f, "%s%s%s: %s\r\n", last == '\n' ? "" : "\r\n", prefix, who, txt);
     fclose(f);
     return 1;
 }

@@ -97,7 +97,12 @@ Public Class GameTests
         Session.Run(Sub(s)
                         s.Spun(2, "Alice", "Bob")
                         s.SetSpins("Alice", "G", "J", "G", "G", "G")
-                        s.PlayRound("Alice: Slingo|Spin Taken", "Alice: SlingoGrid:7")
+                        s.Form.CountdownTimer.Interval = 10
+                        s.Form.Button_StartTimer.PerformClick()
+                        s.Player("Alice", "Slingo|Spin Taken")
+                        ' The last line in the window has no line end yet.
+                        File.AppendAllText(s.ChatFile, "ESP from Alice: SlingoGrid:7")
+                        s.WaitFor(Function() s.Form.Button_SendSpins.Text = "Send Spins")
                         Assert.True(s.Said("** Times Up **"))
                         Assert.Equal("Taken", s.Row("Alice").SubItems(9).Text)
                         Assert.Equal(4200, s.DayPoints("Alice"))

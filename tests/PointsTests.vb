@@ -170,7 +170,8 @@ Public Class PointsTests
                         s.Form.Button_GetNumbers.PerformClick()
                         Assert.True(s.Esped("Bob", "Your Pick of 42 Has Already been sent in, Please pick again"))
                         Assert.DoesNotContain("ESP to Cat", s.Chat())
-                        s.Player("Ann", "7") : s.Player("Bob", "42")
+                        ' The last line in the window has no line end yet.
+                        s.Player("Ann", "7") : File.AppendAllText(s.ChatFile, "ESP from Bob: 42")
                         s.Form.Button_GetNumbers.PerformClick()
                         Assert.True(s.Esped("Ann", "Your Pick has been change to 7"))
                         Assert.True(s.Esped("Bob", "Your Pick of 42 Has been Accepted"))

@@ -133,11 +133,15 @@ Public Class ScoringTests
                         s.Player("Alice", "** Slingo Card Initialized **")
                         s.Form.Button_GetRegs.PerformClick()
                         Assert.Equal(2, s.Form.ListView1.Items.Count)
+                        ' The last line in the window has no line end yet.
+                        File.AppendAllText(s.ChatFile, "ESP from Dan: ** Slingo Card Initialized **")
+                        s.Form.Button_GetRegs.PerformClick()
+                        Assert.Contains("Dan", s.Players())
                         Form1.RoundNumber = 1
                         s.Player("Cat", "** Slingo Card Initialized **")
                         s.Form.Button_GetRegs.PerformClick()
                         Assert.Equal("Error, Game has already started", s.Messages.Last())
-                        Assert.Equal(2, s.Form.ListView1.Items.Count)
+                        Assert.Equal(3, s.Form.ListView1.Items.Count)
                         File.Delete(s.ChatFile)
                         s.Form.Button_ListPlayers.PerformClick()
                         s.Close()
