@@ -29,7 +29,7 @@ Public Class JackpotTests
     End Sub
 
     ' Clicks the jackpot grid's cells so that exactly the given ones are set.
-    Private Shared Sub Pattern(ByVal s As Session, ByVal ParamArray cells() As Integer)
+    Friend Shared Sub Pattern(ByVal s As Session, ByVal ParamArray cells() As Integer)
         For i As Integer = 1 To 25
             If Form1.JPGrid(i).BackColor.Equals(Color.Black) <> cells.Contains(i) Then s.Click(Form1.JPGrid(i))
         Next

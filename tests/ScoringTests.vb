@@ -90,9 +90,7 @@ Public Class ScoringTests
     Public Sub The_card_flags_the_jackpot_pattern_s_squares()
         Session.Run(Sub(s)
                         s.Open()
-                        For q As Integer = 1 To 25
-                            If Form1.JPGrid(q).BackColor.Equals(Color.Black) <> (q = 2) Then s.Click(Form1.JPGrid(q))
-                        Next
+                        JackpotTests.Pattern(s, 2)
                         s.Form.Button_Start.PerformClick()
                         Assert.Equal({2}, Enumerable.Range(1, 25).Where(Function(q) Asc(Form1.GameCard(q - 1)) > 100))
                     End Sub)
