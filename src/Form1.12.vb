@@ -30,11 +30,11 @@ Partial Public Class Form1
         If TempBox.Items.Count > 0 Then
             DapiSpeak("The Following people got a Devil this round", 5000)
             For Count = 0 To TempBox.Items.Count - 1
-                t = Now()
+                devilsStart = Now()
                 DapiSpeak(TempBox.Items(Count).ToString, 5000)
-                av = Now()
-                Do Until av.Subtract(t).TotalMilliseconds >= interval
-                    av = Now()
+                devilsNow = Now()
+                Do Until devilsNow.Subtract(devilsStart).TotalMilliseconds >= interval
+                    devilsNow = Now()
                 Loop
             Next
             DapiSpeak("End Of List", 5000)
@@ -49,11 +49,11 @@ Partial Public Class Form1
 
         For Count = 0 To ListView1.Items.Count - 1
             If ListView1.Items(Count).SubItems(17).Text <> "" Then
-                u = Now()
+                jokersStart = Now()
                 DapiSpeak(ListView1.Items(Count).SubItems(0).Text.ToString + " received a bonus for " + ListView1.Items(Count).SubItems(17).Text.ToString + " Jokers", 5000)
-                aw = Now()
-                Do Until aw.Subtract(u).TotalMilliseconds >= interval
-                    aw = Now()
+                jokersNow = Now()
+                Do Until jokersNow.Subtract(jokersStart).TotalMilliseconds >= interval
+                    jokersNow = Now()
                 Loop
             End If
         Next
@@ -64,11 +64,11 @@ Partial Public Class Form1
 
         For Count = 0 To ListView1.Items.Count - 1
             If ListView1.Items(Count).SubItems(16).Text <> "" Then
-                v = Now()
+                fullCardsStart = Now()
                 DapiSpeak(ListView1.Items(Count).SubItems(0).Text.ToString + " Filled their card. WTG !!", 5000)
-                ax = Now()
-                Do Until ax.Subtract(v).TotalMilliseconds >= interval
-                    ax = Now()
+                fullCardsNow = Now()
+                Do Until fullCardsNow.Subtract(fullCardsStart).TotalMilliseconds >= interval
+                    fullCardsNow = Now()
                 Loop
             End If
         Next
@@ -98,15 +98,15 @@ Partial Public Class Form1
             End If
             For Count = 0 To ListView1.Items.Count - 1
                 If ListView1.Items(Count).SubItems(20).Text <> "" Then
-                    w = Now()
+                    jpWinnersStart = Now()
                     If RB_BonusJP.Checked = True Then
                         DapiSpeak(ListView1.Items(Count).SubItems(0).Text + " gains " + NUD_JPBonusAmount.Value.ToString + " point bonus", 5000)
                     Else
                         DapiSpeak(ListView1.Items(Count).SubItems(0).Text + " " + Format(Result, "##,##0t"), 5000)
                     End If
-                    ay = Now()
-                    Do Until ay.Subtract(w).TotalMilliseconds >= interval
-                        ay = Now()
+                    jpWinnersNow = Now()
+                    Do Until jpWinnersNow.Subtract(jpWinnersStart).TotalMilliseconds >= interval
+                        jpWinnersNow = Now()
                     Loop
                 End If
             Next
@@ -310,20 +310,20 @@ Partial Public Class Form1
                     Count = Count + 1
                 Else
                     'speak what we have and start a new line
-                    x = Now()
+                    notSpunStart = Now()
                     DapiSpeak(Mid(FinalString, 1, FinalString.Length - 3), 5000)
-                    az = Now()
-                    Do Until az.Subtract(x).TotalMilliseconds >= interval
-                        az = Now()
+                    notSpunNow = Now()
+                    Do Until notSpunNow.Subtract(notSpunStart).TotalMilliseconds >= interval
+                        notSpunNow = Now()
                     Loop
                     FinalString = ""
                 End If
             End While
-            x = Now()
+            notSpunStart = Now()
             DapiSpeak(Mid(FinalString, 1, FinalString.Length - 3), 5000)
-            az = Now()
-            Do Until az.Subtract(x).TotalMilliseconds >= interval
-                az = Now()
+            notSpunNow = Now()
+            Do Until notSpunNow.Subtract(notSpunStart).TotalMilliseconds >= interval
+                notSpunNow = Now()
             Loop
             DapiSpeak("End Of List", 5000)
         End If
@@ -418,22 +418,22 @@ Partial Public Class Form1
             MsgBox("Error, No Players Yet", MsgBoxStyle.OkOnly)
         Else
 
-            y = Now()
+            filledStart = Now()
             DapiSpeak("The following people have filled their card :-", 5000)
-            ba = Now()
-            Do Until ba.Subtract(y).TotalMilliseconds >= interval
-                ba = Now()
+            filledNow = Now()
+            Do Until filledNow.Subtract(filledStart).TotalMilliseconds >= interval
+                filledNow = Now()
             Loop
             For count = 0 To ListView1.Items.Count - 1
                 If ListView1.Items(count).SubItems(7).Text = "111111111111" Then
                     SomeDone = True
-                    y = Now()
+                    filledStart = Now()
                     With ListView1.Items(count).SubItems(0)
                         DapiSpeak(.Text, 5000)
                     End With
-                    ba = Now()
-                    Do Until ba.Subtract(y).TotalMilliseconds >= interval
-                        ba = Now()
+                    filledNow = Now()
+                    Do Until filledNow.Subtract(filledStart).TotalMilliseconds >= interval
+                        filledNow = Now()
                     Loop
                 End If
             Next
@@ -491,11 +491,11 @@ Partial Public Class Form1
             DapiSpeak(" * The following have won a DP this hour * ", 5000)
             For count = 0 To AlreadyWon.Length - 1
                 If AlreadyWon.GetValue(count) <> Nothing Then
-                    z = Now()
+                    dpsStart = Now()
                     DapiSpeak(AlreadyWon.GetValue(count).ToString, 5000)
-                    bb = Now()
-                    Do Until bb.Subtract(z).TotalMilliseconds >= interval
-                        bb = Now()
+                    dpsNow = Now()
+                    Do Until dpsNow.Subtract(dpsStart).TotalMilliseconds >= interval
+                        dpsNow = Now()
                     Loop
                 End If
             Next
@@ -555,11 +555,11 @@ Partial Public Class Form1
         For count = 0 To ListView1.Items.Count - 1
             If ListView1.Items(count).SubItems(18).Text <> "" Then
                 ShowMessage = False
-                aa = Now()
+                allDevilsStart = Now()
                 DapiSpeak(ListView1.Items(count).SubItems(0).Text.ToString + " (" + ListView1.Items(count).SubItems(18).Text.ToString + ")", 5000)
-                bc = Now()
-                Do Until bc.Subtract(aa).TotalMilliseconds >= interval
-                    bc = Now()
+                allDevilsNow = Now()
+                Do Until allDevilsNow.Subtract(allDevilsStart).TotalMilliseconds >= interval
+                    allDevilsNow = Now()
                 Loop
             End If
         Next

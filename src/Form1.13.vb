@@ -7,17 +7,14 @@ Imports System.Threading
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private n As DateTime
-    Private r As DateTime
-    Private s As DateTime
-    Private t As DateTime
-    Private ab As DateTime
-    Private ad As DateTime
-    Private bd As DateTime
-    Private bf As DateTime
+    Private devilsStart As DateTime
+    Private missedStart As DateTime
+    Private jpEndStart As DateTime
+    Private missedNow As DateTime
+    Private jpEndNow As DateTime
     Private t0 As DateTime
     Private t2 As DateTime
-    Private d As DateTime
+    Private addedOn As DateTime
     Private StartTime As DateTime
     Private ThisTime As DateTime
     Private StartTime2 As DateTime
@@ -30,21 +27,21 @@ Partial Public Class Form1
     Private TopTemp As DateTime
     Private EspSpeak As DateTime
     Private EspTemp As DateTime
-    Private u As DateTime
-    Private v As DateTime
-    Private w As DateTime
-    Private x As DateTime
-    Private y As DateTime
-    Private z As DateTime
-    Private aa As DateTime
-    Private av As DateTime
-    Private aw As DateTime
-    Private ax As DateTime
-    Private ay As DateTime
-    Private az As DateTime
-    Private ba As DateTime
-    Private bb As DateTime
-    Private bc As DateTime
+    Private jokersStart As DateTime
+    Private fullCardsStart As DateTime
+    Private jpWinnersStart As DateTime
+    Private notSpunStart As DateTime
+    Private filledStart As DateTime
+    Private dpsStart As DateTime
+    Private allDevilsStart As DateTime
+    Private devilsNow As DateTime
+    Private jokersNow As DateTime
+    Private fullCardsNow As DateTime
+    Private jpWinnersNow As DateTime
+    Private notSpunNow As DateTime
+    Private filledNow As DateTime
+    Private dpsNow As DateTime
+    Private allDevilsNow As DateTime
 
 #Region " Windows Form Designer generated code "
 
@@ -92,17 +89,17 @@ Partial Public Class Form1
             ' player spun every round.
             If ListView1.Items(intCount).SubItems(19).Text <> "" Then
                 AllPlayed = False
-                ab = Now
+                missedStart = Now
                 text = ListView1.Items(intCount).SubItems(0).Text.ToString & " (" & ListView1.Items(intCount).SubItems(19).Text().ToString & ")"
                 DapiSpeak(text, 5000)
-                bd = Now
-                diff = bd.Subtract(ab)
+                missedNow = Now
+                diff = missedNow.Subtract(missedStart)
                 ' Busy-waits on the UI thread until interval milliseconds have passed since before
                 ' the speak call, so each name is spaced out in chat. The form stays disabled
                 ' meanwhile.
                 Do Until diff.TotalMilliseconds >= interval
-                    bd = Now
-                    diff = bd.Subtract(ab)
+                    missedNow = Now
+                    diff = missedNow.Subtract(missedStart)
                 Loop
             End If
         Next
@@ -513,7 +510,7 @@ GETOUT:
                 intMax = ListView1.Items.Count - 1
                 For intCounter = 0 To intMax
                     If ListView1.Items(intCounter).SubItems(20).Text <> "" Then
-                        ad = Now
+                        jpEndStart = Now
                         If RB_BonusJP.Checked = True Then
                             strSpeak = ListView1.Items(intCounter).SubItems(0).Text & " who gained " & NUD_JPBonusAmount.Value.ToString & " point bonus"
                             DapiSpeak(strSpeak, 5000)
@@ -521,11 +518,11 @@ GETOUT:
                             strSpeak = ListView1.Items(intCounter).SubItems(0).Text & " " & Format(intWin, "##,##0t")
                             DapiSpeak(strSpeak, 5000)
                         End If
-                        bf = Now
-                        Diff = bf.Subtract(ad)
+                        jpEndNow = Now
+                        Diff = jpEndNow.Subtract(jpEndStart)
                         Do Until Diff.TotalMilliseconds >= interval
-                            bf = Now
-                            Diff = bf.Subtract(ad)
+                            jpEndNow = Now
+                            Diff = jpEndNow.Subtract(jpEndStart)
                         Loop
                     End If
                 Next

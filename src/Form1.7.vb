@@ -325,10 +325,10 @@ Partial Public Class Form1
             ' The week-by-week log only gets an entry when the day list holds more than 3
             ' characters. The day totals are moved and cleared either way.
             If rtb_pointsday.TextLength > 3 Then
-                d = Now
+                addedOn = Now
                 RTB_weekbyweek.AppendText("=========Week by Week Points============")
                 RTB_weekbyweek.AppendText(Chr(13) & Chr(10))
-                RTB_weekbyweek.AppendText("====== Added on " & d & " ======")
+                RTB_weekbyweek.AppendText("====== Added on " & addedOn & " ======")
                 RTB_weekbyweek.AppendText(Chr(13) & Chr(10))
                 RTB_weekbyweek.AppendText(rtb_pointsday.Text)
             End If

@@ -1,13 +1,10 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private waitStart As DateTime
     Private whoCanStart As DateTime
     Private needsStart As DateTime
     Private espStart As DateTime
     Private autoFillStart As DateTime
-    Private waitStart2 As DateTime
-    Private waitStart3 As DateTime
     Private whoCanNow As DateTime
     Private needsNow As DateTime
     Private espNow As DateTime
