@@ -258,10 +258,8 @@ Partial Public Class Form1
             MsgBox("VZones is not running")
 
         Else
-            Dim bob As Object
-            bob = (New String(ChrW(0), 32678))
-            Dim s1 As String = CStr(bob)
-            msgbuf = DapiGetText(s1, Len(bob), 5000)
+            Dim Buffer As String = New String(ChrW(0), 32678)
+            msgbuf = DapiGetText(Buffer, Len(Buffer), 5000)
 
             If msgbuf.Length < 5 Then
                 If MsgBox("DapiTimeOut - No Text Grabbed, Do you want to Try Again ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then

@@ -50,7 +50,7 @@ Partial Public Class Form1
         For Count = 0 To ListView1.Items.Count - 1
             If ListView1.Items(Count).SubItems(17).Text <> "" Then
                 jokersStart = Now()
-                DapiSpeak(ListView1.Items(Count).SubItems(0).Text.ToString + " received a bonus for " + ListView1.Items(Count).SubItems(17).Text.ToString + " Jokers", 5000)
+                DapiSpeak(ListView1.Items(Count).SubItems(0).Text + " received a bonus for " + ListView1.Items(Count).SubItems(17).Text + " Jokers", 5000)
                 jokersNow = Now()
                 Do Until jokersNow.Subtract(jokersStart).TotalMilliseconds >= interval
                     jokersNow = Now()
@@ -65,7 +65,7 @@ Partial Public Class Form1
         For Count = 0 To ListView1.Items.Count - 1
             If ListView1.Items(Count).SubItems(16).Text <> "" Then
                 fullCardsStart = Now()
-                DapiSpeak(ListView1.Items(Count).SubItems(0).Text.ToString + " Filled their card. WTG !!", 5000)
+                DapiSpeak(ListView1.Items(Count).SubItems(0).Text + " Filled their card. WTG !!", 5000)
                 fullCardsNow = Now()
                 Do Until fullCardsNow.Subtract(fullCardsStart).TotalMilliseconds >= interval
                     fullCardsNow = Now()
@@ -556,7 +556,7 @@ Partial Public Class Form1
             If ListView1.Items(count).SubItems(18).Text <> "" Then
                 ShowMessage = False
                 allDevilsStart = Now()
-                DapiSpeak(ListView1.Items(count).SubItems(0).Text.ToString + " (" + ListView1.Items(count).SubItems(18).Text.ToString + ")", 5000)
+                DapiSpeak(ListView1.Items(count).SubItems(0).Text + " (" + ListView1.Items(count).SubItems(18).Text + ")", 5000)
                 allDevilsNow = Now()
                 Do Until allDevilsNow.Subtract(allDevilsStart).TotalMilliseconds >= interval
                     allDevilsNow = Now()

@@ -90,7 +90,7 @@ Partial Public Class Form1
             If ListView1.Items(intCount).SubItems(19).Text <> "" Then
                 AllPlayed = False
                 missedStart = Now
-                text = ListView1.Items(intCount).SubItems(0).Text.ToString & " (" & ListView1.Items(intCount).SubItems(19).Text().ToString & ")"
+                text = ListView1.Items(intCount).SubItems(0).Text & " (" & ListView1.Items(intCount).SubItems(19).Text & ")"
                 DapiSpeak(text, 5000)
                 missedNow = Now
                 diff = missedNow.Subtract(missedStart)
@@ -130,7 +130,7 @@ Partial Public Class Form1
         GroupBox_Jackpot.Enabled = False
     End Sub
     Private Sub Button_GetTs_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_GetTs.Click
-        Dim Buffer As Object
+        Dim Buffer As String
 
         Dim SpeakText As String
         Dim AvieText As String
@@ -149,7 +149,7 @@ Partial Public Class Form1
             MsgBox("VZones is not running")
         Else
             'VZones is running, so do normal processing
-            SpeakText = DapiGetText(CStr(Buffer), Len(Buffer), 5000)
+            SpeakText = DapiGetText(Buffer, Len(Buffer), 5000)
 
             Count = 1
             AvieStart = 0

@@ -86,7 +86,7 @@ Partial Public Class Form1
                 spoken = lvi.Text
                 DapiESP(spoken, "You've won a Prize", 5000)
                 lvi.Text = spoken
-                DapiSpeak("The Winner Is - " & ListView1.Items(X).SubItems(0).Text.ToString, 5000)
+                DapiSpeak("The Winner Is - " & ListView1.Items(X).SubItems(0).Text, 5000)
             End If
 
         End If
@@ -109,7 +109,7 @@ Partial Public Class Form1
             Dim error_b As Integer = 0
             Dim ts As TimeSpan
             Dim sss As String
-            Dim NL As Object
+            Dim NL As String
             Dim LB, LB1, LB2 As Integer
             ' This exact banner is spoken and then searched for in the chat buffer to find the
             ' host's own name. The spoken text and the search text must stay identical.
@@ -142,7 +142,7 @@ Partial Public Class Form1
 
                 ' prepare for get all lines
                 NL = New String(Chr(0), 32678)  ' Empty String
-                RichTextBox1.Text = DapiGetText(CStr(NL), Len(NL), 5000)
+                RichTextBox1.Text = DapiGetText(NL, Len(NL), 5000)
                 ' Retries until at least 5 characters come back. It gives up if the client is gone
                 ' or 10 seconds have passed.
                 While RichTextBox1.TextLength < 5 And error_b = 0
@@ -151,7 +151,7 @@ Partial Public Class Form1
                         MsgBox("VZones is not running")
                         error_b = 1
                     Else
-                        RichTextBox1.Text = DapiGetText(CStr(NL), Len(NL), 5000)
+                        RichTextBox1.Text = DapiGetText(NL, Len(NL), 5000)
                     End If
                     ThisTime = Now
                     ts = ThisTime.Subtract(StartTime)
@@ -282,7 +282,7 @@ Partial Public Class Form1
 
         ' Indexes 0 to 9 map to 100 to 1000 ms in steps of 100, and 10 maps to 2000. Any other
         ' index, including -1 when nothing is selected, gives 500.
-        Select Case CInt(delay_num.SelectedIndex)
+        Select Case delay_num.SelectedIndex
             Case 0
                 interval = 100
             Case 1
@@ -314,7 +314,7 @@ Partial Public Class Form1
     ' Changed the value of the esp delay combo
     Private Sub delay_ESP_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles delay_ESP.SelectedIndexChanged
         ' Same mapping as the speak delay: 100 to 1000 ms, 2000 for index 10, otherwise 500.
-        Select Case CInt(delay_ESP.SelectedIndex)
+        Select Case delay_ESP.SelectedIndex
             Case 0
                 ESP_interval = 100
             Case 1
@@ -475,7 +475,7 @@ Partial Public Class Form1
 
     Private Sub Button_GetNumbers_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_GetNumbers.Click
         Dim P, X, Y, XX, N As Integer
-        Dim NL As Object
+        Dim NL As String
         Dim Getme, spoke As String
 
         Dim m As String
@@ -491,7 +491,7 @@ Partial Public Class Form1
 
         NL = New String(Chr(0), 32678)  ' Empty String
         ' Uses a shorter timeout here than the 5000 used for host detection.
-        RichTextBox1.Text = DapiGetText(CStr(NL), Len(NL), 1500)
+        RichTextBox1.Text = DapiGetText(NL, Len(NL), 1500)
 
         If RichTextBox1.TextLength < 5 Then
             MsgBox("DapiTimeOut... Please Try again")

@@ -162,7 +162,7 @@ Partial Public Class Form1
     ''' character.
     ''' </summary>
     Private Function ReturnAvieName(ByVal aviename As String)
-        Dim PositionOfDash As Object
+        Dim PositionOfDash As Integer
 
         PositionOfDash = InStr(aviename, " - ")
         Return Mid(aviename, PositionOfDash + 3)
