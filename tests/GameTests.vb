@@ -1,6 +1,6 @@
 Imports SlingoHost
 
-' Jobs 5 to 15: the game, played through Form1's buttons and menus against the chat stand-in.
+' The game, played through Form1's buttons and menus against the chat stand-in.
 Public Class GameTests
 
     <Fact>

@@ -1,6 +1,6 @@
 Imports SlingoHost
 
-' Jobs 24 and 25: the jackpot panel and the jackpot games.
+' The jackpot panel and the jackpot games.
 Public Class JackpotTests
 
     <Fact>

@@ -1,6 +1,6 @@
 Imports SlingoHost
 
-' Jobs 16 to 21: the points and the tie-breaker, through Form1's buttons and menus.
+' The points and the tie-breaker, through Form1's buttons and menus.
 Public Class PointsTests
 
     ' Adds points by hand to the view shown (day or month).
