@@ -196,9 +196,8 @@ Partial Public Class Form1
 
                     ' Added to make sure operator has not accidently hit these buttons twice.
                     If AvieText = LastAvie And ItAmount = LastAmount Then
-                        ' 6 is the Yes result; anything else cancels so a repeated hand-over is
-                        ' not counted twice.
-                        If MsgBox("This is the same Avatar & Amount as last time, do you wish to continue ?", MsgBoxStyle.YesNo) <> 6 Then
+                        ' Anything but Yes cancels, so a repeated hand-over is not counted twice.
+                        If MsgBox("This is the same Avatar & Amount as last time, do you wish to continue ?", MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then
                             GoTo GETOUT
                         End If
                     End If

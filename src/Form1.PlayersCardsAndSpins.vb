@@ -134,7 +134,6 @@ Partial Public Class Form1
     Private Sub Button_ListPlayers_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_ListPlayers.Click
         'this event sub is where we list the Registered Players - connected event with the press of a button
         Dim ListItem As String
-        Dim NameBox As ListViewItem.ListViewSubItem
         Dim y As Integer
         Dim t As TimeSpan
 
@@ -162,10 +161,8 @@ Partial Public Class Form1
 
         For y = 0 To (ListView1.Items.Count - 1)
             ListSpeak = Now
-            NameBox = ListView1.Items(y).SubItems(0)
-            ListItem = NameBox.Text
+            ListItem = ListView1.Items(y).SubItems(0).Text
             DapiSpeak(ListItem, 5000)
-            NameBox.Text = ListItem
             TempSpeak = Now
             t = TempSpeak.Subtract(ListSpeak)
             Do While t.TotalMilliseconds < interval

@@ -28,8 +28,7 @@ Partial Public Class Form1
             End While
 
             If Y = 0 Then
-                ' Style 4 is Yes/No, and 6 is the Yes result.
-                If MsgBox("All current Players have been called" & vbLf & "Do you wish to Reset ?", 4) = 6 Then
+                If MsgBox("All current Players have been called" & vbLf & "Do you wish to Reset ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                     StartTime = Now
                     ' Reset List
                     Array.Clear(AlreadyWon, 0, AlreadyWon.Length)
@@ -80,12 +79,7 @@ Partial Public Class Form1
                 Z = Array.IndexOf(AlreadyWon, Nothing)
                 AlreadyWon.SetValue(ListView1.Items(X).SubItems(0).Text, Z)
 
-                Dim lvi As ListViewItem.ListViewSubItem
-                Dim spoken As String
-                lvi = ListView1.Items(X).SubItems(0)
-                spoken = lvi.Text
-                DapiESP(spoken, "You've won a Prize", 5000)
-                lvi.Text = spoken
+                DapiESP(ListView1.Items(X).SubItems(0).Text, "You've won a Prize", 5000)
                 DapiSpeak("The Winner Is - " & ListView1.Items(X).SubItems(0).Text, 5000)
             End If
 
