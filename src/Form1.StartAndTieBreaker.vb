@@ -90,7 +90,7 @@ Partial Public Class Form1
     ' Start Slingo
     ' recovering = 1 then the program has started by
     ' *reco*very and dosent need to reset to card
-    Private Function Start(ByVal Recoving As Integer)
+    Private Function Start(ByVal Recovering As Integer)
         MI_Recover.Enabled = False
         Me.Enabled = False
 
@@ -102,14 +102,14 @@ Partial Public Class Form1
         Else
             Dim error_b As Integer = 0
             Dim ts As TimeSpan
-            Dim sss As String
-            Dim NL As String
+            Dim Banner As String
+            Dim Buffer As String
             Dim LB, LB1, LB2 As Integer
             ' This exact banner is spoken and then searched for in the chat buffer to find the
             ' host's own name. The spoken text and the search text must stay identical.
-            sss = " * Slingo Hoster by Marlowe " & version_no & " * "
+            Banner = " * Slingo Hoster by Marlowe " & version_no & " * "
             StartTime = Now
-            DapiSpeak(sss, 5000)
+            DapiSpeak(Banner, 5000)
             ThisTime = Now
             ts = ThisTime.Subtract(StartTime)
             While ts.TotalMilliseconds < 250
@@ -135,8 +135,8 @@ Partial Public Class Form1
                 RichTextBox1.Clear()
 
                 ' prepare for get all lines
-                NL = New String(Chr(0), 32678)  ' Empty String
-                RichTextBox1.Text = DapiGetText(NL, Len(NL), 5000)
+                Buffer = New String(Chr(0), 32678)  ' Empty String
+                RichTextBox1.Text = DapiGetText(Buffer, Len(Buffer), 5000)
                 ' Retries until at least 5 characters come back. It gives up if the client is gone
                 ' or 10 seconds have passed.
                 While RichTextBox1.TextLength < 5 And error_b = 0
@@ -145,7 +145,7 @@ Partial Public Class Form1
                         MsgBox("VZones is not running")
                         error_b = 1
                     Else
-                        RichTextBox1.Text = DapiGetText(NL, Len(NL), 5000)
+                        RichTextBox1.Text = DapiGetText(Buffer, Len(Buffer), 5000)
                     End If
                     ThisTime = Now
                     ts = ThisTime.Subtract(StartTime)
@@ -157,12 +157,12 @@ Partial Public Class Form1
                 If error_b = 0 Then
                     ' LB2 ends on the last occurrence of the start banner and LB on the one before
                     ' it, or 0 if there is only one.
-                    LB2 = InStr(1, RichTextBox1.Text, sss)
+                    LB2 = InStr(1, RichTextBox1.Text, Banner)
                     If LB2 > 0 Then
                         LB = 0
                         LB1 = 1
                         While LB1 > 0
-                            LB1 = InStr(LB2 + 1, RichTextBox1.Text, sss)
+                            LB1 = InStr(LB2 + 1, RichTextBox1.Text, Banner)
                             If LB1 > 0 Then
                                 LB = LB2
                                 LB2 = LB1
@@ -200,7 +200,7 @@ Partial Public Class Form1
                 MI_JPSettings.Enabled = False
                 ' Any value other than 0 skips the host announcement, jackpot setup, new card and
                 ' card readout. Only host detection runs.
-                If Recoving = 0 Then
+                If Recovering = 0 Then
                     StartTime = Now
                     DapiSpeak("Your Host for today is " & hostname, 5000)
                     ThisTime = Now
@@ -381,8 +381,7 @@ Partial Public Class Form1
 
     Private Sub Button_TieBreaker_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_TieBreaker.Click
         Dim x As Integer
-        ' This local hostname shadows the form-level host name and holds a player label only.
-        Dim hostname As String
+        Dim points As String
         Button_TieBreaker.Enabled = False
 
         NormalDisplay()
@@ -402,10 +401,10 @@ Partial Public Class Form1
         x = 0
         While x < TBArray(TBAN).Length
             If TBArray(TBAN).GetValue(x) <> Nothing Then
-                hostname = CStr(TBArray2(TBAN).GetValue(x))
-                ' The label format "name - value" must match the rebuild in
+                points = CStr(TBArray2(TBAN).GetValue(x))
+                ' The label format "points - name" must match the rebuild in
                 ' Button_GetNumbers_Click, or the check-state lookup there fails.
-                CheckedListBox1.Items.Add(hostname & " - " + TBArray(TBAN).GetValue(x))
+                CheckedListBox1.Items.Add(points & " - " + TBArray(TBAN).GetValue(x))
             End If
             x = x + 1
         End While
@@ -469,7 +468,7 @@ Partial Public Class Form1
 
     Private Sub Button_GetNumbers_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_GetNumbers.Click
         Dim P, X, Y, XX, N As Integer
-        Dim NL As String
+        Dim Buffer As String
         Dim Getme, spoke As String
 
         Dim m As String
@@ -483,9 +482,9 @@ Partial Public Class Form1
 
         ' Goto text
 
-        NL = New String(Chr(0), 32678)  ' Empty String
+        Buffer = New String(Chr(0), 32678)  ' Empty String
         ' Uses a shorter timeout here than the 5000 used for host detection.
-        RichTextBox1.Text = DapiGetText(NL, Len(NL), 1500)
+        RichTextBox1.Text = DapiGetText(Buffer, Len(Buffer), 1500)
 
         If RichTextBox1.TextLength < 5 Then
             MsgBox("DapiTimeOut... Please Try again")
