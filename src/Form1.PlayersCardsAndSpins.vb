@@ -3,18 +3,18 @@ Partial Public Class Form1
 
 
     Private Function GetRegs()
-        Dim avie, regtime As String
-        Dim Result
+        Dim avie, regtext As String
+        Dim Buffer As String
         Dim t As TimeSpan
-        Dim i, q, p, ResponseTime As Integer
+        Dim i, q, p, AvieIdx As Integer
         If Not DapiIsVZThere() Then
             MsgBox("VZones is not running")
         Else
 
             RichTextBox1.Clear()
             ' The length of this null-filled buffer caps how much text is read.
-            Result = New String(vbNullChar, 32678)
-            RichTextBox1.Text = Replace(DapiGetText(Result, Len(Result), 5000), vbCr, "")
+            Buffer = New String(vbNullChar, 32678)
+            RichTextBox1.Text = Replace(DapiGetText(Buffer, Len(Buffer), 5000), vbCr, "")
             'reading VZones text window. Max read is 32678 charaters
             If RichTextBox1.TextLength < 5 Then
                 MsgBox("DapiTimeOut - No Text Grabbed")
@@ -52,25 +52,25 @@ Partial Public Class Form1
                             i = RichTextBox1.TextLength + 1
                         End If
 
-                        regtime = Mid(RichTextBox1.Text, q + 2, i - q - 2)
-                        If regtime = "** Slingo Card Initialized **" Then
+                        regtext = Mid(RichTextBox1.Text, q + 2, i - q - 2)
+                        If regtext = "** Slingo Card Initialized **" Then
                             ' A player is added only once, and only when no removal announcement
                             ' follows this registration in the text. The search starts at q, so a
                             ' player who is removed and then registers again is accepted from the
                             ' later message.
                             If AvieIndex(avie) = -1 And InStr(q, RichTextBox1.Text, vbLf & hostname & ": " & avie & " has been removed from the list", CompareMethod.Binary) = 0 Then
                                 ListView1.Items.Add(avie)
-                                ResponseTime = AvieIndex(avie)
+                                AvieIdx = AvieIndex(avie)
                                 ' The item itself is column 0, so this adds one sub-item for every
                                 ' other column. SubItems(6) and (8) below need at least nine
                                 ' columns, and GenerateSpins writes up to SubItems(17).
                                 For loopvar As Integer = 0 To ListView1.Columns.Count - 2
-                                    ListView1.Items(ResponseTime).SubItems.Add("")
+                                    ListView1.Items(AvieIdx).SubItems.Add("")
                                 Next
                                 ' Blank card: one "0" per grid cell. PlayerCardDisplay colours a
                                 ' cell red where this string holds "1".
-                                ListView1.Items(ResponseTime).SubItems(6).Text = "0000000000000000000000000"
-                                ListView1.Items(ResponseTime).SubItems(8).Text = "0"
+                                ListView1.Items(AvieIdx).SubItems(6).Text = "0000000000000000000000000"
+                                ListView1.Items(AvieIdx).SubItems(8).Text = "0"
                                 RegSpeak = Now
                                 DapiESP(avie, "Registration Accepted", 5000)
                                 RegTemp = Now
@@ -662,8 +662,8 @@ Partial Public Class Form1
 
 
     Private Function ESPSpins()
-        Dim SpinStr, Avie, regvar As String
-        Dim tmp, xintavie, yintavie, xcard As Integer
+        Dim SpinStr, Avie, Card As String
+        Dim DayPoints, Tokens, DayIndex, xcard As Integer
         Dim t As System.TimeSpan
 
         For xcard = 0 To ListView1.Items.Count - 1
@@ -676,23 +676,23 @@ Partial Public Class Form1
                 ' otherwise encode the current round spins
                 SpinStr = NewEncodeSpins(ListView1.Items(xcard).SubItems(1).Text, ListView1.Items(xcard).SubItems(2).Text, ListView1.Items(xcard).SubItems(3).Text, ListView1.Items(xcard).SubItems(4).Text, ListView1.Items(xcard).SubItems(5).Text)
             End If
-            regvar = ListView1.Items(xcard).SubItems(6).Text
+            Card = ListView1.Items(xcard).SubItems(6).Text
             ' Column 8 must hold an integer. GetRegs sets it to "0", and any non-numeric text
             ' makes CInt throw.
-            xintavie = CInt(ListView1.Items(xcard).SubItems(8).Text)
-            ' sort out the previous round jackpot bingo count
-            yintavie = Array.IndexOf(myarrday, Avie)
-            If yintavie > -1 Then
-                tmp = myarrday2.GetValue(yintavie)
+            Tokens = CInt(ListView1.Items(xcard).SubItems(8).Text)
+            ' the player's points for the day
+            DayIndex = Array.IndexOf(myarrday, Avie)
+            If DayIndex > -1 Then
+                DayPoints = myarrday2.GetValue(DayIndex)
             Else
-                tmp = 0
+                DayPoints = 0
             End If
             ' Finally send the spins through ESP
             EspSpeak = Now
             ' The message fields are, in order: encoded spins, the card string from column 6,
             ' column 8, the round number, and the player's myarrday2 value or 0. These messages
             ' are spaced by ESP_interval, not interval.
-            DapiESP(Avie, "SlingoSpin|" & SpinStr & "|" & regvar.ToString & "|" & xintavie.ToString & "|" & RoundNumber.ToString & "|" & tmp.ToString, 10000)
+            DapiESP(Avie, "SlingoSpin|" & SpinStr & "|" & Card & "|" & Tokens.ToString & "|" & RoundNumber.ToString & "|" & DayPoints.ToString, 10000)
             EspTemp = Now
             t = EspTemp.Subtract(EspSpeak)
             Do While t.TotalMilliseconds < ESP_interval
@@ -704,8 +704,8 @@ Partial Public Class Form1
 
     Private Sub MI_ReSendSpin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MI_ReSendSpin.Click
         ' this re-sends only the spins of the selected press back to him/her
-        Dim SpinStr, Avie, regvar As String
-        Dim xintavie, xcard, yintavie, tmp As Integer
+        Dim SpinStr, Avie, Card As String
+        Dim Tokens, xcard, DayIndex, DayPoints As Integer
 
         ' Check if Avie is selected
         If ListView1.SelectedIndices.Count > 0 Then
@@ -722,17 +722,17 @@ Partial Public Class Form1
                 ' First get the Spins for the day to an encoded string
                 SpinStr = NewEncodeSpins(ListView1.Items(xcard).SubItems(1).Text, ListView1.Items(xcard).SubItems(2).Text, ListView1.Items(xcard).SubItems(3).Text, ListView1.Items(xcard).SubItems(4).Text, ListView1.Items(xcard).SubItems(5).Text)
             End If
-            regvar = ListView1.Items(xcard).SubItems(6).Text
-            xintavie = CInt(ListView1.Items(xcard).SubItems(8).Text)
-            ' sort out the previous round jackpot bingo count
-            yintavie = Array.IndexOf(myarrday, Avie)
-            If yintavie > -1 Then
-                tmp = myarrday2.GetValue(yintavie)
+            Card = ListView1.Items(xcard).SubItems(6).Text
+            Tokens = CInt(ListView1.Items(xcard).SubItems(8).Text)
+            ' the player's points for the day
+            DayIndex = Array.IndexOf(myarrday, Avie)
+            If DayIndex > -1 Then
+                DayPoints = myarrday2.GetValue(DayIndex)
             Else
-                tmp = 0
+                DayPoints = 0
             End If
             ' Only a single message is sent, so no pause follows it.
-            DapiESP(Avie, "SlingoSpin|" & SpinStr & "|" & regvar.ToString & "|" & xintavie.ToString & "|" & RoundNumber.ToString & "|" & tmp.ToString, 10000)
+            DapiESP(Avie, "SlingoSpin|" & SpinStr & "|" & Card & "|" & Tokens.ToString & "|" & RoundNumber.ToString & "|" & DayPoints.ToString, 10000)
 
         Else
             ' otherwise no avie is selected in the listview
