@@ -8,7 +8,7 @@ Partial Public Class Form1
     Private Function EncodeSpins(ByVal S1 As String, ByVal S2 As String, _
     ByVal S3 As String, ByVal S4 As String, ByVal S5 As String) As String
         Dim HoldValue As String = ""
-        Dim nowtime As Integer
+        Dim SpinNumber As Integer
         Dim myarrSpins(4) As String
         Dim myRan As Integer
         Dim x As Integer
@@ -42,11 +42,11 @@ Partial Public Class Form1
                 Case ""
                     HoldValue = HoldValue & Chr(16 + myRan)
                 Case Else
-                    nowtime = CType(myarrSpins.GetValue(x), Integer)
+                    SpinNumber = CType(myarrSpins.GetValue(x), Integer)
 
                     ' Same shift as the new encoder. Example: myRan = 100, x = 2 and 40 give
                     ' Chr(110).
-                    HoldValue = HoldValue & Chr(nowtime - (15 * x) + myRan)
+                    HoldValue = HoldValue & Chr(SpinNumber - (15 * x) + myRan)
             End Select
         Next x
 
@@ -70,11 +70,11 @@ Partial Public Class Form1
     Private Function NewEncodeSpins(ByVal S1 As String, ByVal S2 As String, _
     ByVal S3 As String, ByVal S4 As String, ByVal S5 As String) As String
         Dim HoldValue As String = ""
-        Dim nowtime As Integer
+        Dim SpinNumber As Integer
         Dim myarrSpins(4) As String
         Dim myRan As Integer
         Dim x As Integer
-        Dim TimeLength As Decimal
+        Dim ChunkLength As Decimal
         Dim CurrLength As Integer
         Dim NewValue As String = ""
         Dim myarrNewValue(5) As String
@@ -113,12 +113,12 @@ Partial Public Class Form1
 
                     Case Else   ' numbers
 
-                        nowtime = CType(myarrSpins.GetValue(x), Integer)
+                        SpinNumber = CType(myarrSpins.GetValue(x), Integer)
 
                         ' Numbers are shifted down by 15 per column before myRan is added.
                         ' Example: myRan = 100, x = 2 and 40 give Chr(110). A spin that is not a
                         ' whole number makes CType throw.
-                        myarrNewValue(x) = Chr(nowtime - (15 * x) + myRan).ToString
+                        myarrNewValue(x) = Chr(SpinNumber - (15 * x) + myRan).ToString
                 End Select
             Next x
         Else
@@ -140,12 +140,12 @@ Partial Public Class Form1
                         myarrNewValue(x) = Chr(myRan - 16).ToString
 
                     Case Else   'if timer running then use counter value
-                        nowtime = CType(myarrSpins.GetValue(x), Integer)
+                        SpinNumber = CType(myarrSpins.GetValue(x), Integer)
 
                         ' While the timer runs, the offsets are subtracted from myRan instead of
                         ' added, so the same spin encodes differently before and after Start
                         ' Timer. Example: myRan = 150 with 40 in column x = 2 gives Chr(150 - 10).
-                        myarrNewValue(x) = Chr(myRan - (nowtime - (15 * x))).ToString
+                        myarrNewValue(x) = Chr(myRan - (SpinNumber - (15 * x))).ToString
                 End Select
             Next x
         End If
@@ -173,7 +173,7 @@ Partial Public Class Form1
         Next
 
 
-        TimeLength = NewValue.Length / 7   'limit to approx 5 seperate
+        ChunkLength = NewValue.Length / 7   'limit to approx 5 seperate
 
         y = 0
         For x = 0 To 5
@@ -181,7 +181,7 @@ Partial Public Class Form1
             ' even, so chunk sizes vary by one. Example: a 10-character name gives 10 / 7 = 1.43
             ' and cut points 1, 3, 4, 6, 7, 9. Chunks of 1, 2, 1, 2, 1, 2 go before the six
             ' entries, and the last character follows them.
-            CurrLength = System.Convert.ToInt32(TimeLength * (x + 1))
+            CurrLength = System.Convert.ToInt32(ChunkLength * (x + 1))
 
             ' When a cut point is zero or equals the previous one, no name characters go before
             ' this entry. This happens with names shorter than seven characters.
