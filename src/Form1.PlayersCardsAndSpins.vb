@@ -663,7 +663,7 @@ Partial Public Class Form1
 
     Private Function ESPSpins()
         Dim SpinStr, Avie, Card As String
-        Dim DayPoints, Tokens, DayIndex, xcard As Integer
+        Dim DayPoints, FreeSpinCount, DayIndex, xcard As Integer
         Dim t As System.TimeSpan
 
         For xcard = 0 To ListView1.Items.Count - 1
@@ -679,7 +679,7 @@ Partial Public Class Form1
             Card = ListView1.Items(xcard).SubItems(6).Text
             ' Column 8 must hold an integer. GetRegs sets it to "0", and any non-numeric text
             ' makes CInt throw.
-            Tokens = CInt(ListView1.Items(xcard).SubItems(8).Text)
+            FreeSpinCount = CInt(ListView1.Items(xcard).SubItems(8).Text)
             ' the player's points for the day
             DayIndex = Array.IndexOf(myarrday, Avie)
             If DayIndex > -1 Then
@@ -692,7 +692,7 @@ Partial Public Class Form1
             ' The message fields are, in order: encoded spins, the card string from column 6,
             ' column 8, the round number, and the player's myarrday2 value or 0. These messages
             ' are spaced by ESP_interval, not interval.
-            DapiESP(Avie, "SlingoSpin|" & SpinStr & "|" & Card & "|" & Tokens.ToString & "|" & RoundNumber.ToString & "|" & DayPoints.ToString, 10000)
+            DapiESP(Avie, "SlingoSpin|" & SpinStr & "|" & Card & "|" & FreeSpinCount.ToString & "|" & RoundNumber.ToString & "|" & DayPoints.ToString, 10000)
             EspTemp = Now
             t = EspTemp.Subtract(EspSpeak)
             Do While t.TotalMilliseconds < ESP_interval
@@ -705,7 +705,7 @@ Partial Public Class Form1
     Private Sub MI_ReSendSpin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MI_ReSendSpin.Click
         ' this re-sends only the spins of the selected press back to him/her
         Dim SpinStr, Avie, Card As String
-        Dim Tokens, xcard, DayIndex, DayPoints As Integer
+        Dim FreeSpinCount, xcard, DayIndex, DayPoints As Integer
 
         ' Check if Avie is selected
         If ListView1.SelectedIndices.Count > 0 Then
@@ -723,7 +723,7 @@ Partial Public Class Form1
                 SpinStr = NewEncodeSpins(ListView1.Items(xcard).SubItems(1).Text, ListView1.Items(xcard).SubItems(2).Text, ListView1.Items(xcard).SubItems(3).Text, ListView1.Items(xcard).SubItems(4).Text, ListView1.Items(xcard).SubItems(5).Text)
             End If
             Card = ListView1.Items(xcard).SubItems(6).Text
-            Tokens = CInt(ListView1.Items(xcard).SubItems(8).Text)
+            FreeSpinCount = CInt(ListView1.Items(xcard).SubItems(8).Text)
             ' the player's points for the day
             DayIndex = Array.IndexOf(myarrday, Avie)
             If DayIndex > -1 Then
@@ -732,7 +732,7 @@ Partial Public Class Form1
                 DayPoints = 0
             End If
             ' Only a single message is sent, so no pause follows it.
-            DapiESP(Avie, "SlingoSpin|" & SpinStr & "|" & Card & "|" & Tokens.ToString & "|" & RoundNumber.ToString & "|" & DayPoints.ToString, 10000)
+            DapiESP(Avie, "SlingoSpin|" & SpinStr & "|" & Card & "|" & FreeSpinCount.ToString & "|" & RoundNumber.ToString & "|" & DayPoints.ToString, 10000)
 
         Else
             ' otherwise no avie is selected in the listview

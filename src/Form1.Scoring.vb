@@ -449,8 +449,8 @@ Partial Public Class Form1
         Dim counter6 As Integer
         Dim SDvalue As Integer
         Dim BingoNums As String
-        Dim Score As Integer
-        Dim ScoreInc As Integer = 0        ' to count full card wins
+        Dim FreeSpinCount As Integer
+        Dim FullCardCount As Integer = 0        ' to count full card wins
 
         For counter6 = 0 To ListView1.Items.Count - 1
 
@@ -489,7 +489,7 @@ Partial Public Class Form1
                 BingoNums = ListView1.Items(counter6).SubItems(6).Text
 
                 SDvalue = 0         'joker value 
-                Score = MakeNumber(ListView1.Items(counter6).SubItems(8).Text)
+                FreeSpinCount = MakeNumber(ListView1.Items(counter6).SubItems(8).Text)
 
                 For counter2 = 1 To 5
                     If ListView1.Items(counter6).SubItems(counter2).Text = "J" Or ListView1.Items(counter6).SubItems(counter2).Text = "S" Then
@@ -501,7 +501,7 @@ Partial Public Class Form1
                     If ListView1.Items(counter6).SubItems(counter2).Text = "G" Then
                         counter = counter + 1000
                     ElseIf ListView1.Items(counter6).SubItems(counter2).Text = "F" Then
-                        Score = Score + 1
+                        FreeSpinCount = FreeSpinCount + 1
                     Else
 
                         If ListView1.Items(counter6).SubItems(counter2 + 9).Text <> "" Then
@@ -531,7 +531,7 @@ Partial Public Class Form1
                 Next counter2
 
                 'Adjust Score File now too
-                ListView1.Items(counter6).SubItems(8).Text = Score.ToString
+                ListView1.Items(counter6).SubItems(8).Text = FreeSpinCount.ToString
 
                 ' Fewer than 3 "J" or "S" columns give no bonus and leave column 17 unchanged.
                 Select Case SDvalue
@@ -606,14 +606,14 @@ Partial Public Class Form1
 
             ' This counts every player, including those CheckRoundOk skipped.
             If ListView1.Items(counter6).SubItems(7).Text = "111111111111" Then
-                ScoreInc += 1
+                FullCardCount += 1
             End If
 
         Next counter6
 
         StatusBar1.Panels(7).Text = "0"
         Button_SendSpins.Text = "Send Spins"
-        StatusBar1.Panels(10).Text = ScoreInc.ToString
+        StatusBar1.Panels(10).Text = FullCardCount.ToString
 
         ' Round 20 is the last that sends spins.
         If RoundNumber > 19 Then
