@@ -117,9 +117,9 @@ Partial Public Class Form1
     End Function
 
     Private Function CheckRoundOk(ByVal Index As Integer) As Boolean
-        Dim Token As Integer
-        Dim CardNum As Integer
-        Dim TokenIndex As Integer
+        Dim FreeSpinCount As Integer
+        Dim DayPoints As Integer
+        Dim DayIndex As Integer
 
         If ListView1.Items(Index).SubItems(7).Text = "111111111111" Then
             Return False
@@ -128,44 +128,44 @@ Partial Public Class Form1
                 Return True
             End If
         ElseIf ListView1.Items(Index).SubItems(9).Text <> "" Then
-            Token = MakeNumber(ListView1.Items(Index).SubItems(8).Text)
-            If ListView1.Items(Index).SubItems(9).Text = "Free" And Token > 0 Then
-                Token = Token - 1
-                ListView1.Items(Index).SubItems(8).Text = CStr(Token)
+            FreeSpinCount = MakeNumber(ListView1.Items(Index).SubItems(8).Text)
+            If ListView1.Items(Index).SubItems(9).Text = "Free" And FreeSpinCount > 0 Then
+                FreeSpinCount = FreeSpinCount - 1
+                ListView1.Items(Index).SubItems(8).Text = CStr(FreeSpinCount)
                 Return True
             End If
-            TokenIndex = Array.IndexOf(myarrday, ListView1.Items(Index).SubItems(0).Text)
-            If TokenIndex > -1 Then
-                CardNum = myarrday2.GetValue(TokenIndex)
+            DayIndex = Array.IndexOf(myarrday, ListView1.Items(Index).SubItems(0).Text)
+            If DayIndex > -1 Then
+                DayPoints = myarrday2.GetValue(DayIndex)
                 Select Case RoundNumber
                     Case 17
-                        If CardNum >= 500 Then
-                            CardNum = CardNum - 500
-                            myarrday2.SetValue(CardNum, TokenIndex)
+                        If DayPoints >= 500 Then
+                            DayPoints = DayPoints - 500
+                            myarrday2.SetValue(DayPoints, DayIndex)
                             Return True
                         Else
                             Return False
                         End If
                     Case 18
-                        If CardNum >= 1000 Then
-                            CardNum = CardNum - 1000
-                            myarrday2.SetValue(CardNum, TokenIndex)
+                        If DayPoints >= 1000 Then
+                            DayPoints = DayPoints - 1000
+                            myarrday2.SetValue(DayPoints, DayIndex)
                             Return True
                         Else
                             Return False
                         End If
                     Case 19
-                        If CardNum >= 1500 Then
-                            CardNum = CardNum - 1500
-                            myarrday2.SetValue(CardNum, TokenIndex)
+                        If DayPoints >= 1500 Then
+                            DayPoints = DayPoints - 1500
+                            myarrday2.SetValue(DayPoints, DayIndex)
                             Return True
                         Else
                             Return False
                         End If
                     Case 20
-                        If CardNum >= 2000 Then
-                            CardNum = CardNum - 2000
-                            myarrday2.SetValue(CardNum, TokenIndex)
+                        If DayPoints >= 2000 Then
+                            DayPoints = DayPoints - 2000
+                            myarrday2.SetValue(DayPoints, DayIndex)
                             Return True
                         Else
                             Return False
