@@ -469,19 +469,19 @@ Partial Public Class Form1
 
     Private Function SaveMacrostofile(ByVal filename As String)
         Dim i As Integer
-        Dim Separator As String
+        Dim contents As String
         Dim myarrindex As String = "0"
 
         Do While i < MacroArray.Length
             ' Each slot is written as "@~@i@~@" followed by macro i. Three slots A, empty, C give
             ' "@~@0@~@A@~@1@~@Macro 1@~@2@~@C@~@3@~@".
-            Separator = Separator & "@~@" & myarrindex & "@~@"
+            contents = contents & "@~@" & myarrindex & "@~@"
             If MacroArray.GetValue(i) <> Nothing Then
-                Separator = Separator + MacroArray.GetValue(i)
+                contents = contents + MacroArray.GetValue(i)
             Else
                 ' An empty slot is written as "Macro n" so every slot has text between its
                 ' markers.
-                Separator = Separator + "Macro " & myarrindex
+                contents = contents + "Macro " & myarrindex
             End If
             i = i + 1
             myarrindex = CStr(i)
@@ -489,14 +489,14 @@ Partial Public Class Form1
         myarrindex = CStr(i)
         ' The loader needs this closing marker, numbered MacroArray.Length, to find the end of the
         ' last macro.
-        Separator = Separator & "@~@" & myarrindex & "@~@"
+        contents = contents & "@~@" & myarrindex & "@~@"
 
         ' FileMode.Create replaces any earlier file, and all slots go out in one WriteLine call.
         Dim fs As New System.IO.FileStream(filename, System.IO.FileMode.Create)
-        Dim sr As System.IO.StreamWriter
-        sr = New System.IO.StreamWriter(fs)
-        sr.WriteLine(Separator.ToString)
-        sr.Close()
+        Dim sw As System.IO.StreamWriter
+        sw = New System.IO.StreamWriter(fs)
+        sw.WriteLine(contents)
+        sw.Close()
         fs.Close()
 
     End Function
