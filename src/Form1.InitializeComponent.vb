@@ -184,7 +184,7 @@ Partial Public Class Form1
         Me.Label_Round = New System.Windows.Forms.Label
         Me.Label_Timeleft = New System.Windows.Forms.Label
         Me.Button_FullCards = New System.Windows.Forms.Button
-        Me.CB_ListDevilsEtc = New System.Windows.Forms.ContextMenu
+        Me.CM_ListDevilsEtc = New System.Windows.Forms.ContextMenu
         Me.MI_ListDevils = New System.Windows.Forms.MenuItem
         Me.MI_JokerBonus = New System.Windows.Forms.MenuItem
         Me.MI_FullCards = New System.Windows.Forms.MenuItem
@@ -1680,7 +1680,7 @@ Partial Public Class Form1
         '
         'Button_FullCards
         '
-        Me.Button_FullCards.ContextMenu = Me.CB_ListDevilsEtc
+        Me.Button_FullCards.ContextMenu = Me.CM_ListDevilsEtc
         Me.Button_FullCards.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button_FullCards.Location = New System.Drawing.Point(80, 96)
         Me.Button_FullCards.Name = "Button_FullCards"
@@ -1688,9 +1688,9 @@ Partial Public Class Form1
         Me.Button_FullCards.TabIndex = 60
         Me.Button_FullCards.Text = "Full Cards"
         '
-        'CB_ListDevilsEtc
+        'CM_ListDevilsEtc
         '
-        Me.CB_ListDevilsEtc.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.MI_ListDevils, Me.MI_JokerBonus, Me.MI_FullCards, Me.MI_ListAllDevilsForGame, Me.MenuItem7, Me.MI_ListNoRoundsNotSpun, Me.MI_JackpotWinners})
+        Me.CM_ListDevilsEtc.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.MI_ListDevils, Me.MI_JokerBonus, Me.MI_FullCards, Me.MI_ListAllDevilsForGame, Me.MenuItem7, Me.MI_ListNoRoundsNotSpun, Me.MI_JackpotWinners})
         '
         'MI_ListDevils
         '

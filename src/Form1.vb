@@ -155,7 +155,7 @@ Partial Public Class Form1
     Friend WithEvents MI_JokerBonus As System.Windows.Forms.MenuItem
     Friend WithEvents CM_TieBreaker As System.Windows.Forms.ContextMenu
     Friend WithEvents MI_ListDevils As System.Windows.Forms.MenuItem
-    Friend WithEvents CB_ListDevilsEtc As System.Windows.Forms.ContextMenu
+    Friend WithEvents CM_ListDevilsEtc As System.Windows.Forms.ContextMenu
     Friend WithEvents CB_JokerBonus As System.Windows.Forms.CheckBox
     Friend WithEvents JokerBonus As System.Windows.Forms.ColumnHeader
     Friend WithEvents FilledCard As System.Windows.Forms.ColumnHeader
